@@ -48,9 +48,8 @@ Public Class Form1
         note.AutoSize = False
         note.Location = New Point(14, 195)
         note.Size = New Size(340, 60)
-        ' This text is for display only. Changing 20 here does not change the balloon calculation.
         note.Text = "Use numbers such as 250000.00 (no R or separators)." & Environment.NewLine & _
-                    "Balloon: " & (20D).ToString("0.##", CultureInfo.InvariantCulture) & _
+                    "Balloon: " & clsFinance.BalloonPercent.ToString("0.##", CultureInfo.InvariantCulture) & _
                     "% of vehicle price, due at the end."
         GroupBox1.Controls.Add(note)
         Me.ActiveControl = txtCarPrice

@@ -7,7 +7,7 @@ Imports System
 ''' </summary>
 Public Class clsFinance
     ' The balloon is this percentage of the vehicle price, due after the last installment.
-    Private Const BalloonPercent As Decimal = 20D
+    Public Const BalloonPercent As Decimal = 20D
 
     Public ReadOnly Property VehiclePrice As Decimal
     Public ReadOnly Property Deposit As Decimal
